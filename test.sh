@@ -1,0 +1,9 @@
+#!/usr/bin/env bash
+# Builds every program and runs all tests under Mono; needs DISPLAY set to a running X server.
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build Samples.slnx -nologo -v q
+runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+for t in tests/*/bin/Debug/net48/*.Tests.dll; do
+  mono "$runner" "$t" -noappdomain -parallel none
+done

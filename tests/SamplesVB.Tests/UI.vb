@@ -1,0 +1,81 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Drives the samples' forms as a user would: board files in a temporary folder, message boxes
+''' answered and read.
+''' </summary>
+Public Module UI
+    Public Function NewBoards() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "twb" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Environment.SetEnvironmentVariable("TWB_BOARDS", dir)
+        Return dir
+    End Function
+
+    Public Function Board(dir As String, number As Integer, ParamArray lines() As String) As String
+        Dim file As String = Path.Combine(dir, number & ".txt")
+        System.IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+
+    ''' <summary>A key's value in a board file, Nothing when absent.</summary>
+    Public Function Value(file As String, key As String) As String
+        For Each line As String In System.IO.File.ReadAllLines(file)
+            If line.StartsWith(key & "=") Then Return line.Substring(key.Length + 1)
+        Next
+        Return Nothing
+    End Function
+
+    Public Function Show(Of T As {Form, New})() As T
+        Dim f As New T()
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Public Function Find(Of T As Control)(f As Control, name As String) As T
+        Return DirectCast(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Public Sub Click(f As Control, name As String)
+        Find(Of Button)(f, name).PerformClick()
+    End Sub
+
+    Public Function Field(o As Object, name As String) As Object
+        Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    ''' <summary>Pumps messages until cond holds or the seconds run out.</summary>
+    Public Function WaitFor(cond As Func(Of Boolean), Optional seconds As Double = 5) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until cond()
+            If Now > until Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>Runs act, answers each message box it shows with answer; returns their texts.</summary>
+    Public Function Boxes(act As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                        texts.Add(CStr(Field(f, "msgbox_text")))
+                        f.DialogResult = answer
+                    End If
+                Next
+            End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Return texts
+    End Function
+End Module
