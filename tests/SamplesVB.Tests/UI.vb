@@ -43,7 +43,11 @@ Public Module UI
     End Sub
 
     Public Function Field(o As Object, name As String) As Object
-        Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+        Dim t As Type = o.GetType()
+        Do Until t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance) IsNot Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
     End Function
 
     ''' <summary>Pumps messages until cond holds or the seconds run out.</summary>
@@ -57,16 +61,28 @@ Public Module UI
         Return True
     End Function
 
-    ''' <summary>Runs act, answers each message box it shows with answer; returns their texts.</summary>
-    Public Function Boxes(act As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+    ''' <summary>
+    ''' Runs act and answers the modal forms it opens: each message box with answer (its text is
+    ''' returned), a file dialog with the file, any other form once with other.
+    ''' </summary>
+    Public Function Boxes(act As Action, Optional answer As DialogResult = DialogResult.OK,
+                          Optional file As String = Nothing, Optional other As Action(Of Form) = Nothing) As List(Of String)
         Dim texts As New List(Of String)
+        Dim seen As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                    If Not f.Visible OrElse Not f.Modal OrElse Not seen.Add(f) Then Continue For
+                    If f.GetType().Name = "MessageBoxForm" Then
                         texts.Add(CStr(Field(f, "msgbox_text")))
                         f.DialogResult = answer
+                    ElseIf f.GetType().Name = "DialogForm" Then
+                        Dim dialog As Object = Field(f, "owner")
+                        DirectCast(Field(dialog, "fileNameComboBox"), ComboBox).Text = file
+                        DirectCast(Field(dialog, "openSaveButton"), Button).PerformClick()
+                    ElseIf other IsNot Nothing Then
+                        f.BeginInvoke(other, f)
                     End If
                 Next
             End Sub
