@@ -5,6 +5,6 @@ cd "$(dirname "$0")"
 dotnet build Samples.slnx -nologo -v q
 export FONTCONFIG_FILE="$PWD/stubs/fonts.conf"
 runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
-for t in tests/*/bin/Debug/net48/*.Tests.dll; do
-  mono "$runner" "$t" -noappdomain -parallel none
+for t in tests/*/; do
+  mono "$runner" "$t/bin/Debug/net48/$(basename "$t").dll" -noappdomain -parallel none
 done

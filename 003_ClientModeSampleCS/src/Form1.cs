@@ -568,6 +568,7 @@ namespace ClientModeSampleCS
             this.ClientList.UseCompatibleStateImageBehavior = false;
             this.ClientList.View = System.Windows.Forms.View.Details;
             this.ClientList.SelectedIndexChanged += new System.EventHandler(this.ClientList_SelectedIndexChanged);
+            this.ClientList.ColumnWidthChanging += new System.Windows.Forms.ColumnWidthChangingEventHandler(this.ClientList_ColumnWidthChanging);
             // 
             // ColumnHeader_Number
             // 

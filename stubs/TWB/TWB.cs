@@ -306,6 +306,56 @@ namespace Techw.IO
         /// <summary>A raw 16-bit AD value (0..65535) in volts, 0-5 V.</summary>
         public static double TWB_An16ToVolt(int value, int range) => value * 5.0 / 65536;
 
+        // The C# surface, over the same implementation.
+        public enum STATUS : uint { OK = 0 }
+        public enum RPORT { P1, P2, P4, P5, PA, POUT, USER_STATUS, DA0, DA1 }
+        public enum WPORT { P4, PA, POUT, USER_STATUS, DA0, DA1 }
+        public enum RWPORT { P4, PA }
+        public struct PRODUCT_INFO { public int Number; }
+
+        public static STATUS Listen(out IntPtr hListen, string address, int port)
+        {
+            hListen = (IntPtr)(-1);
+            return (STATUS)TWB_Listen(ref hListen, address, port);
+        }
+
+        public static STATUS CloseListenSocket(IntPtr hListen) => (STATUS)TWB_CloseListenSocket(hListen);
+
+        public static STATUS Accept(IntPtr hListen, out IntPtr hDev)
+        {
+            hDev = IntPtr.Zero;
+            return (STATUS)TWB_Accept(hListen, ref hDev, TWB_ACCEPT_OPT.TWB_ACCEPT_NOOPT);
+        }
+
+        public static STATUS ReadPI(IntPtr hDev, out PRODUCT_INFO info)
+        {
+            var pi = new TWB_PRODUCT_INFO();
+            STATUS status = (STATUS)TWB_ReadPI(hDev, ref pi);
+            info = new PRODUCT_INFO { Number = pi.Number };
+            return status;
+        }
+
+        public static STATUS Close(IntPtr hDev) => (STATUS)TWB_Close(hDev);
+
+        public static STATUS PortRead(IntPtr hDev, RPORT port, out byte data)
+        {
+            STATUS status = (STATUS)Get(hDev, port.ToString(), out int v);
+            data = (byte)v;
+            return status;
+        }
+
+        public static STATUS PortWrite(IntPtr hDev, WPORT port, byte data) => (STATUS)Set(hDev, port.ToString(), data, 0xFF);
+
+        public static STATUS PortSetDir(IntPtr hDev, RWPORT port, byte dir) => (STATUS)Set(hDev, port + "_DIR", dir, 0xFF);
+
+        public static STATUS ADRead(IntPtr hDev, int channel, out int value)
+        {
+            value = 0;
+            return (STATUS)TWB_ADRead(hDev, channel, ref value);
+        }
+
+        public static double An16ToVolt(int value) => TWB_An16ToVolt(value, 0);
+
         static int PerCounter(IntPtr hDev, TWB_PC_BITS bits, string setting, object value) =>
             Use(hDev, b =>
             {
