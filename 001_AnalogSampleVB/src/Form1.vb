@@ -19,6 +19,11 @@ Public Class Form1
 		AddHandler Me.m_timer.Elapsed, AddressOf Me.DoSamplings
 
 		Me.m_AnalogIOControl.TraceLog.Add("Analog in/out sample started.")
+
+		'creates the controller object, takes its device and starts sampling
+		g_objPmacCtrl = New PmacControls.PComPmac_Ctrl()
+		g_objPmac = g_objPmacCtrl.PmacDevice
+		StartSampling()
 	End Sub
 #End Region
 
