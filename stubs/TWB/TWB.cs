@@ -63,11 +63,12 @@ namespace Techw.IO
 
             public void Put(string key, object value)
             {
-                List<string> lines = System.IO.File.ReadAllLines(File).ToList();
+                List<string> lines = ReadLines(File);
                 int i = lines.FindIndex(l => l.Split('=')[0].Trim() == key);
                 string line = key + "=" + value;
                 if (i < 0) lines.Add(line); else lines[i] = line;
-                System.IO.File.WriteAllLines(File, lines);
+                using (var w = new StreamWriter(Open(File, FileMode.Create, FileAccess.Write)))
+                    lines.ForEach(w.WriteLine);
             }
 
             // Hardware events: about every 100 ms the board file is looked at, and the event's
@@ -83,8 +84,15 @@ namespace Techw.IO
                     int[] now, was;
                     lock (sync)
                     {
-                        if (!Alive) return;
-                        now = Enumerable.Range(0, 8).Select(i => Get((i < 4 ? "PC" : "AD") + i % 4)).ToArray();
+                        try
+                        {
+                            if (!Alive) return;
+                            now = Enumerable.Range(0, 8).Select(i => Get((i < 4 ? "PC" : "AD") + i % 4)).ToArray();
+                        }
+                        catch (IOException)
+                        {
+                            return; // being written just now: the next look sees it
+                        }
                         was = last ?? now;
                         last = now;
                     }
@@ -135,10 +143,22 @@ namespace Techw.IO
 
         static string Folder => Environment.GetEnvironmentVariable("TWB_BOARDS") ?? "";
 
+        // Board files are shared with whoever edits them while a program runs.
+        static FileStream Open(string file, FileMode mode, FileAccess access) =>
+            new FileStream(file, mode, access, FileShare.ReadWrite | FileShare.Delete);
+
+        static List<string> ReadLines(string file)
+        {
+            var lines = new List<string>();
+            using (var r = new StreamReader(Open(file, FileMode.Open, FileAccess.Read)))
+                for (string l; (l = r.ReadLine()) != null;) lines.Add(l);
+            return lines;
+        }
+
         static Dictionary<string, string> Read(string file)
         {
             var d = new Dictionary<string, string>();
-            foreach (string line in System.IO.File.ReadAllLines(file))
+            foreach (string line in ReadLines(file))
             {
                 int eq = line.IndexOf('=');
                 if (eq > 0) d[line.Substring(0, eq).Trim()] = line.Substring(eq + 1).Trim();

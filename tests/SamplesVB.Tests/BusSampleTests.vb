@@ -27,12 +27,7 @@ Public Class BusSampleTests
     <Fact>
     Public Sub ConnectRejectsBadNumbersAndMissingBoards()
         Using f As Form1 = Show(Of Form1)()
-            Dim number As TextBox = Find(Of TextBox)(f, "textNumber")
-            For Each c In {("abc", "装置番号に数値を入力してください。"), ("70000", "装置番号は0-65535の範囲で入力してください。"), ("4", "デバイスに接続できません。")}
-                number.Text = c.Item1
-                Assert.Equal({c.Item2}, Boxes(Sub() Click(f, "Connect")))
-            Next
-            Assert.True(Find(Of Button)(f, "Connect").Enabled)
+            ConnectMessages(f, ("abc", "装置番号に数値を入力してください。"), ("70000", "装置番号は0-65535の範囲で入力してください。"), ("4", "デバイスに接続できません。"))
         End Using
     End Sub
 
@@ -90,15 +85,6 @@ Public Class BusSampleTests
 
     <Fact>
     Public Sub DisconnectCloseAndExit()
-        Dim f As Form1 = Connected()
-        Click(f, "Disconnect")
-        Assert.True(Find(Of Button)(f, "Connect").Enabled)
-        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
-        Click(f, "Connect")
-        f.Close()
-        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
-        f = Show(Of Form1)()
-        Click(f, "CloseBtn")
-        Assert.True(f.IsDisposed)
+        UI.DisconnectCloseAndExit(AddressOf Connected)
     End Sub
 End Class

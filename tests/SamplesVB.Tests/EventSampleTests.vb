@@ -14,7 +14,10 @@ Public Class EventSampleTests
     End Function
 
     Private Sub SetInput(key As String, value As Integer)
-        System.IO.File.WriteAllLines(file, System.IO.File.ReadAllLines(file).Select(Function(l) If(l.StartsWith(key & "="), key & "=" & value, l)))
+        Dim lines = System.IO.File.ReadAllLines(file).Select(Function(l) If(l.StartsWith(key & "="), key & "=" & value, l)).ToList()
+        Using w As New StreamWriter(New FileStream(file, FileMode.Create, FileAccess.Write, FileShare.ReadWrite))
+            lines.ForEach(AddressOf w.WriteLine)
+        End Using
     End Sub
 
     <Fact>
@@ -33,11 +36,7 @@ Public Class EventSampleTests
     <Fact>
     Public Sub ConnectRejectsBadNumbersAndMissingBoards()
         Using f As Form1 = Show(Of Form1)()
-            Dim number As TextBox = Find(Of TextBox)(f, "textNumber")
-            For Each c In {("x", "装置番号に数値を入力してください。"), ("65536", "装置番号は0-65535の範囲で入力してください。"), ("6", "デバイスに接続できません。")}
-                number.Text = c.Item1
-                Assert.Equal({c.Item2}, Boxes(Sub() Click(f, "Connect")))
-            Next
+            ConnectMessages(f, ("x", "装置番号に数値を入力してください。"), ("65536", "装置番号は0-65535の範囲で入力してください。"), ("6", "デバイスに接続できません。"))
         End Using
     End Sub
 
@@ -131,15 +130,6 @@ Public Class EventSampleTests
 
     <Fact>
     Public Sub DisconnectCloseAndExit()
-        Dim f As Form1 = Connected()
-        Click(f, "Disconnect")
-        Assert.True(Find(Of Button)(f, "Connect").Enabled)
-        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
-        Click(f, "Connect")
-        f.Close()
-        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
-        f = Show(Of Form1)()
-        Click(f, "CloseBtn")
-        Assert.True(f.IsDisposed)
+        UI.DisconnectCloseAndExit(AddressOf Connected)
     End Sub
 End Class

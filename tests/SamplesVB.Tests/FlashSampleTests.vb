@@ -35,11 +35,7 @@ Public Class FlashSampleTests
     <Fact>
     Public Sub ConnectRejectsBadNumbersAndMissingBoards()
         Using f As Form1 = Show(Of Form1)()
-            Dim number As TextBox = Find(Of TextBox)(f, "textNumber")
-            For Each c In {("x", "装置番号に数値を入力してください。"), ("-1", "装置番号は0-65535の範囲で入力してください。"), ("9", "デバイスに接続できません。")}
-                number.Text = c.Item1
-                Assert.Equal({c.Item2}, Boxes(Sub() Click(f, "Connect")))
-            Next
+            ConnectMessages(f, ("x", "装置番号に数値を入力してください。"), ("-1", "装置番号は0-65535の範囲で入力してください。"), ("9", "デバイスに接続できません。"))
             Assert.False(Find(Of Button)(f, "WriteBtn").Enabled)
         End Using
     End Sub
@@ -133,15 +129,6 @@ Public Class FlashSampleTests
 
     <Fact>
     Public Sub DisconnectCloseAndExit()
-        Dim f As Form1 = Connected()
-        Click(f, "Disconnect")
-        Assert.True(Find(Of Button)(f, "Connect").Enabled)
-        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
-        Click(f, "Connect")
-        f.Close()
-        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
-        f = Show(Of Form1)()
-        Click(f, "CloseBtn")
-        Assert.True(f.IsDisposed)
+        UI.DisconnectCloseAndExit(AddressOf Connected)
     End Sub
 End Class

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports Xunit
 
 ''' <summary>
 ''' Drives the samples' forms as a user would: board files in a temporary folder, message boxes
@@ -94,4 +95,27 @@ Public Module UI
         End Try
         Return texts
     End Function
+
+    ''' <summary>Each number typed before 接続 gives its message, and nothing connects.</summary>
+    Public Sub ConnectMessages(f As Form, ParamArray cases() As (Number As String, Message As String))
+        For Each c In cases
+            Find(Of TextBox)(f, "textNumber").Text = c.Number
+            Assert.Equal({c.Message}, Boxes(Sub() Click(f, "Connect")))
+            Assert.True(Find(Of Button)(f, "Connect").Enabled)
+        Next
+    End Sub
+
+    ''' <summary>切断, closing the window while connected, and 終了: the board is closed each time.</summary>
+    Public Sub DisconnectCloseAndExit(Of T As {Form, New})(connected As Func(Of T))
+        Dim f As T = connected()
+        Click(f, "Disconnect")
+        Assert.True(Find(Of Button)(f, "Connect").Enabled)
+        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
+        Click(f, "Connect")
+        f.Close()
+        Assert.Equal(Of Object)(IntPtr.Zero, Field(f, "m_hDev"))
+        f = Show(Of T)()
+        Click(f, "CloseBtn")
+        Assert.True(f.IsDisposed)
+    End Sub
 End Module
