@@ -59,7 +59,10 @@ namespace Techw.IO
 
             public virtual bool Alive => System.IO.File.Exists(File);
 
-            public int Get(string key) => Read(File).TryGetValue(key, out string v) ? ParseInt(v) : 0;
+            public int Get(string key) => Value(Read(File), key);
+
+            static int Value(Dictionary<string, string> values, string key) =>
+                values.TryGetValue(key, out string v) ? ParseInt(v) : 0;
 
             public void Put(string key, object value)
             {
@@ -87,7 +90,8 @@ namespace Techw.IO
                         try
                         {
                             if (!Alive) return;
-                            now = Enumerable.Range(0, 8).Select(i => Get((i < 4 ? "PC" : "AD") + i % 4)).ToArray();
+                            Dictionary<string, string> values = Read(File);
+                            now = Enumerable.Range(0, 8).Select(i => Value(values, (i < 4 ? "PC" : "AD") + i % 4)).ToArray();
                         }
                         catch (IOException)
                         {
