@@ -1963,9 +1963,8 @@ namespace ClientModeSampleCS
         {
             Microsoft.Win32.RegistryKey regkey;
 
-            // Opens the key for writing but never creates it. If the key does not exist yet,
-            // nothing is saved and the next start uses the defaults again.
-            regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\\Meldeno\\ClientModeSample\\Option", true);
+            // Opens the key for writing, creating it when it does not exist yet.
+            regkey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\Meldeno\\ClientModeSample\\Option");
             if (regkey == null)
             {
                 return;

@@ -63,8 +63,8 @@ Public Class Form1
     Private Sub SaveOption()
         Dim regkey As Microsoft.Win32.RegistryKey
 
-        ' The key is never created here, so if it is absent the settings are not saved.
-        regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Meldeno\ClientModeSample\Option", True)
+        ' The key is created here when it is absent, so the settings are always saved.
+        regkey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Meldeno\ClientModeSample\Option")
         If regkey Is Nothing Then
             Return
         End If

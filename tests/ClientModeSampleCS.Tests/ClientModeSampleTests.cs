@@ -206,7 +206,7 @@ public class ClientModeSampleTests : IDisposable
         widthChanging.Invoke(list, new object[] { e });
         Assert.True(e.Cancel);
         Assert.Equal(0, e.NewWidth);
-        Registry.CurrentUser.CreateSubKey(Key).DeleteValue("Port");
+        Registry.CurrentUser.DeleteSubKeyTree(Key, false);
         Click(f, "ExitBtn");
         Assert.Equal(port, Registry.CurrentUser.OpenSubKey(Key).GetValue("Port"));
         board.ReceiveTimeout = 2000;

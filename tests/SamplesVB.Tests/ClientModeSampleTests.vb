@@ -183,7 +183,7 @@ Public Class ClientModeSampleTests
         Dim f As Form1 = Show(Of Form1)()
         Dim board As TcpClient = Online(port, "7")
         Listed(f, 1)
-        Registry.CurrentUser.CreateSubKey(Key).DeleteValue("Port")
+        Registry.CurrentUser.DeleteSubKeyTree(Key, False)
         Click(f, "ExitBtn")
         Assert.Equal(port, Registry.CurrentUser.OpenSubKey(Key).GetValue("Port"))
         Assert.Equal("", Registry.CurrentUser.OpenSubKey(Key).GetValue("LocalAddress"))
