@@ -13,7 +13,7 @@ Public Class Form1
 	Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		'hides the parameters tab of the profile control
 		Me.m_AnalogIOControl.HideParamTabs()
-		' Read only here; 200 to 100000 ms is allowed, and changes after load have no effect.
+		' 200 to 100000 ms is allowed; a change while running applies from the next cycle on.
 		Me.m_timer.Interval = Me.m_CycleDelayMs.Value
 		Me.m_timer.AutoReset = True
 		AddHandler Me.m_timer.Elapsed, AddressOf Me.DoSamplings
@@ -24,6 +24,13 @@ Public Class Form1
 		g_objPmacCtrl = New PmacControls.PComPmac_Ctrl()
 		g_objPmac = g_objPmacCtrl.PmacDevice
 		StartSampling()
+	End Sub
+
+	''' <summary>
+	''' Applies a new sample period to the timer
+	''' </summary>
+	Private Sub m_CycleDelayMs_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_CycleDelayMs.ValueChanged
+		Me.m_timer.Interval = Me.m_CycleDelayMs.Value
 	End Sub
 #End Region
 

@@ -43,4 +43,17 @@ Public Class AnalogSampleTests
             f.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ANewSamplePeriodBecomesTheSamplingTimersInterval()
+        Dim f As Form1 = Started()
+        Dim timer As Timers.Timer = DirectCast(Field(f, "m_timer"), Timers.Timer)
+        Try
+            Find(Of NumericUpDown)(f, "m_CycleDelayMs").Value = 3000
+            Assert.Equal(3000.0, timer.Interval)
+        Finally
+            timer.Stop()
+            f.Dispose()
+        End Try
+    End Sub
 End Class
