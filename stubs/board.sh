@@ -3,4 +3,4 @@
 # is the number) and stays connected until it is ended.  Usage: stubs/board.sh N [PORT] [HOST]
 exec 3<>"/dev/tcp/${3:-127.0.0.1}/${2:-50176}" || exit 1
 echo "$1" >&3
-cat <&3 >/dev/null
+exec cat <&3 >/dev/null

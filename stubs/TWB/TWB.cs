@@ -64,14 +64,24 @@ namespace Techw.IO
             static int Value(Dictionary<string, string> values, string key) =>
                 values.TryGetValue(key, out string v) ? ParseInt(v) : 0;
 
+            // A value already there is not written again. A new one goes to a file of its own that
+            // then replaces the board file in one step, so a reader never finds it missing or part
+            // written; when the board file was edited in the meantime, the edit is read in again.
             public void Put(string key, object value)
             {
-                List<string> lines = ReadLines(File);
-                int i = lines.FindIndex(l => l.Split('=')[0].Trim() == key);
                 string line = key + "=" + value;
-                if (i < 0) lines.Add(line); else lines[i] = line;
-                using (var w = new StreamWriter(Open(File, FileMode.Create, FileAccess.Write)))
-                    lines.ForEach(w.WriteLine);
+                for (;;)
+                {
+                    List<string> was = ReadLines(File), lines = new List<string>(was);
+                    int i = lines.FindIndex(l => l.Split('=')[0].Trim() == key);
+                    if (i >= 0 && lines[i] == line) return;
+                    if (i < 0) lines.Add(line); else lines[i] = line;
+                    string tmp = File + "." + System.Diagnostics.Process.GetCurrentProcess().Id + ".tmp";
+                    System.IO.File.WriteAllLines(tmp, lines);
+                    if (!ReadLines(File).SequenceEqual(was)) continue;
+                    System.IO.File.Replace(tmp, File, null);
+                    return;
+                }
             }
 
             // Hardware events: about every 100 ms the board file is looked at, and the event's
