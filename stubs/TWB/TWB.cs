@@ -157,14 +157,11 @@ namespace Techw.IO
 
         static string Folder => Environment.GetEnvironmentVariable("TWB_BOARDS") ?? "";
 
-        // Board files are shared with whoever edits them while a program runs.
-        static FileStream Open(string file, FileMode mode, FileAccess access) =>
-            new FileStream(file, mode, access, FileShare.ReadWrite | FileShare.Delete);
-
+        // Board files are read shared with whoever edits or replaces them while a program runs.
         static List<string> ReadLines(string file)
         {
             var lines = new List<string>();
-            using (var r = new StreamReader(Open(file, FileMode.Open, FileAccess.Read)))
+            using (var r = new StreamReader(new FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite | FileShare.Delete)))
                 for (string l; (l = r.ReadLine()) != null;) lines.Add(l);
             return lines;
         }
