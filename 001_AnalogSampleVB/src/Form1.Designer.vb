@@ -81,7 +81,7 @@ Partial Class Form1
         CircularGaugeCalibrationMark1.Value = 0.0!
         CircularGaugeCalibrationMark2.Distance = -0.15!
         CircularGaugeCalibrationMark2.Text = "0"
-        CircularGaugeCalibrationMark2.Value = -512.0!
+        CircularGaugeCalibrationMark2.Value = 512.0!
         CircularGaugeScale1.CalibrationMarks.Add(CircularGaugeCalibrationMark1)
         CircularGaugeScale1.CalibrationMarks.Add(CircularGaugeCalibrationMark2)
         CircularGaugeScale1.MajorTickIntervale = -110.0!
@@ -93,8 +93,8 @@ Partial Class Form1
         CircularGaugeScale1.TickColor = System.Drawing.Color.White
         Me.m_AnaInCh0.CircularGaugeScale = CircularGaugeScale1
         Me.m_AnaInCh0.Location = New System.Drawing.Point(12, 13)
-        Me.m_AnaInCh0.Maximum = 511.0!
-        Me.m_AnaInCh0.Minimum = -512.0!
+        Me.m_AnaInCh0.Maximum = 1023.0!
+        Me.m_AnaInCh0.Minimum = 0.0!
         Me.m_AnaInCh0.Name = "m_AnaInCh0"
         Me.m_AnaInCh0.PivotOffsetX = 0.0!
         Me.m_AnaInCh0.PivotOffsetY = 0.0!
@@ -123,7 +123,7 @@ Partial Class Form1
         CircularGaugeCalibrationMark3.Value = 0.0!
         CircularGaugeCalibrationMark4.Distance = -0.17!
         CircularGaugeCalibrationMark4.Text = "0"
-        CircularGaugeCalibrationMark4.Value = -512.0!
+        CircularGaugeCalibrationMark4.Value = 512.0!
         CircularGaugeScale2.CalibrationMarks.Add(CircularGaugeCalibrationMark3)
         CircularGaugeScale2.CalibrationMarks.Add(CircularGaugeCalibrationMark4)
         CircularGaugeScale2.MajorTickColor = System.Drawing.Color.Lavender
@@ -136,8 +136,8 @@ Partial Class Form1
         CircularGaugeScale2.TickColor = System.Drawing.Color.White
         Me.m_AnaInCh1.CircularGaugeScale = CircularGaugeScale2
         Me.m_AnaInCh1.Location = New System.Drawing.Point(12, 13)
-        Me.m_AnaInCh1.Maximum = 511.0!
-        Me.m_AnaInCh1.Minimum = -512.0!
+        Me.m_AnaInCh1.Maximum = 1023.0!
+        Me.m_AnaInCh1.Minimum = 0.0!
         Me.m_AnaInCh1.Name = "m_AnaInCh1"
         Me.m_AnaInCh1.PivotOffsetX = 0.0!
         Me.m_AnaInCh1.PivotOffsetY = 0.0!

@@ -27,6 +27,13 @@ Public Class Form1
 	End Sub
 
 	''' <summary>
+	''' Stops the sampling timer when the form closes
+	''' </summary>
+	Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+		Me.m_timer.Stop()
+	End Sub
+
+	''' <summary>
 	''' Applies a new sample period to the timer
 	''' </summary>
 	Private Sub m_CycleDelayMs_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_CycleDelayMs.ValueChanged
@@ -71,11 +78,18 @@ Public Class Form1
 		' NOTE: Analog channel 0 in read/write mode before sample analog channel 1
         g_objPmac.GetResponse("P1=ADC(0) C 12 R")
 
-		'set values in the gauges
+		'set values in the gauges, on the form's thread
 		' Values shown start at 0, but PMAC ADC(0) and ADC(1) returns from -512 to 511
-		Me.m_AnaInCh0.Value = g_objPmac.ResponseInt + 512
+		Dim ch0 As Single = g_objPmac.ResponseInt + 512
 		' Raw -512 shows as 0, 511 as 1023.
-		Me.m_AnaInCh1.Value = g_objPmac.GetVariableInt("ADC(1)") + 512
+		Dim ch1 As Single = g_objPmac.GetVariableInt("ADC(1)") + 512
+		' A closed form's gauges are no longer set.
+		If Me.IsHandleCreated Then
+			Me.BeginInvoke(Sub()
+							   Me.m_AnaInCh0.Value = ch0
+							   Me.m_AnaInCh1.Value = ch1
+						   End Sub)
+		End If
 
 		' Cleared last so the next tick can sample; an exception above leaves it set.
 		g_SamplingTHActive = False

@@ -32,12 +32,16 @@ Public Class AnalogSampleTests
     End Sub
 
     <Fact>
-    Public Sub EachCycleShowsTheControllersNewValues()
+    Public Sub EachCycleShowsTheControllersNewValuesOnTheGaugesScaleFromTheFormsThread()
         Dim f As Form1 = Started()
+        Dim crossThread As Boolean = False
         Try
             Assert.True(WaitFor(Function() Gauge(f, "m_AnaInCh0").Value = 412, 0.5))
+            AddHandler Gauge(f, "m_AnaInCh1").Invalidated, Sub() crossThread = crossThread Or Gauge(f, "m_AnaInCh1").InvokeRequired
             File.WriteAllLines(variables, {"ADC(0)=-512", "ADC(1)=511"})
             Assert.True(WaitFor(Function() Gauge(f, "m_AnaInCh0").Value = 0 And Gauge(f, "m_AnaInCh1").Value = 1023, 2))
+            Assert.Equal({0.0F, 1023.0F}, {Gauge(f, "m_AnaInCh1").Minimum, Gauge(f, "m_AnaInCh1").Maximum})
+            Assert.False(crossThread)
         Finally
             DirectCast(Field(f, "m_timer"), Timers.Timer).Stop()
             f.Dispose()
