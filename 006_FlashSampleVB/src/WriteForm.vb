@@ -23,14 +23,19 @@ Public Class WriteForm
             MsgBox("ファイルを指定してください。", MsgBoxStyle.Exclamation)
             Return
         End If
+        ' A typed address or size counts when it is one on the list.
+        If ComboAddr.FindStringExact(ComboAddr.Text) < 0 Or ComboSize.FindStringExact(ComboSize.Text) < 0 Then
+            MsgBox("書込みアドレスとサイズは一覧にある値を指定してください。", MsgBoxStyle.Exclamation)
+            Return
+        End If
         If MsgBox("この内容で書込みを行いますか?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then
             Return
         End If
         '  データセット
-        m_Address += ComboAddr.SelectedIndex * 128
+        m_Address += ComboAddr.FindStringExact(ComboAddr.Text) * 128
         ' Index 0 gives 128 and index 31 gives 4096, matching the list built in the
         ' constructor.
-        m_Size = (ComboSize.SelectedIndex + 1) * 128
+        m_Size = (ComboSize.FindStringExact(ComboSize.Text) + 1) * 128
 
         DialogResult = DialogResult.OK
         Me.Close()

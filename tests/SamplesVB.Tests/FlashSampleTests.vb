@@ -105,6 +105,28 @@ Public Class FlashSampleTests
     End Sub
 
     <Fact>
+    Public Sub WriteFormTakesATypedAddressAndSizeOnlyFromTheList()
+        Dim data As String = Path.Combine(dir, "data.bin")
+        System.IO.File.WriteAllBytes(data, Enumerable.Repeat(CByte(&H11), 300).ToArray())
+        Using f As Form1 = Connected()
+            Dim texts = Boxes(Sub() Click(f, "WriteBtn"), DialogResult.Yes, data,
+                Sub(w)
+                    ' What a user types goes into the combo's own text box.
+                    Dim type = Sub(combo As String, text As String) DirectCast(Field(Find(Of ComboBox)(w, combo), "textbox_ctrl"), TextBox).Text = text
+                    Click(w, "RefBtn")
+                    type("ComboAddr", "1081")
+                    Click(w, "OK_Button")
+                    type("ComboAddr", "1080")
+                    type("ComboSize", "256")
+                    Click(w, "OK_Button")
+                End Sub)
+            Assert.Equal({"書込みアドレスとサイズは一覧にある値を指定してください。", "この内容で書込みを行いますか?", "正常に終了しました。"}, texts)
+            Dim mem As Byte() = System.IO.File.ReadAllBytes(flash)
+            Assert.Equal(Enumerable.Range(&H1080, 256), Enumerable.Range(0, mem.Length).Where(Function(i) mem(i) = &H11))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WriteFormWithoutAFileAsksForOneAndCancelWritesNothing()
         Using f As Form1 = Connected()
             Dim texts = Boxes(Sub() Click(f, "WriteBtn"), other:=
