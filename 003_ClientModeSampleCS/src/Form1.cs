@@ -1955,6 +1955,7 @@ namespace ClientModeSampleCS
                 // The stored Port value must be a registry DWORD. The (int) cast throws
                 // InvalidCastException on any other stored type.
                 m_LocalPort = (int)regkey.GetValue("Port", 50176);
+                regkey.Close();
             }
         }
 
@@ -1972,6 +1973,7 @@ namespace ClientModeSampleCS
 
             regkey.SetValue("LocalAddress", m_strLocalIP);
             regkey.SetValue("Port", m_LocalPort);
+            regkey.Close();
         }
         
         private void DeleteAllItem()

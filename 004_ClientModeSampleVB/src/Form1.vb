@@ -58,6 +58,7 @@ Public Class Form1
         m_strLocalIP = DirectCast(regkey.GetValue("LocalAddress", ""), String)
         ' The default of 50176 applies when the value is absent even though the key exists.
         m_LocalPort = regkey.GetValue("Port", 50176)
+        regkey.Close()
     End Sub
 
     Private Sub SaveOption()
@@ -71,6 +72,7 @@ Public Class Form1
 
         regkey.SetValue("LocalAddress", m_strLocalIP)
         regkey.SetValue("Port", m_LocalPort)
+        regkey.Close()
     End Sub
 
     Private Sub OptionBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionBtn.Click
