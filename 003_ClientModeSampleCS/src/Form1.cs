@@ -588,7 +588,7 @@ namespace ClientModeSampleCS
             // timer1
             // 
             this.timer1.Enabled = true;
-            this.timer1.Tick += new System.EventHandler(this.timer1_Tick_1);
+            this.timer1.Tick += new System.EventHandler(this.timer1_Tick);
             // 
             // GroupBox9
             // 
@@ -1859,13 +1859,9 @@ namespace ClientModeSampleCS
         // エラーコードに対応したエラーメッセージを返す
         private string GetErrMsg(TWB.STATUS tw_status)
         {
-            string errmsg;
-
             // Formats the status as 8 hex digits, zero-padded. For example, a status of 5 is shown
             // as 00000005.
-            errmsg = String.Format("エラーが発生しました。TWB.STATUS = {0,0:X8}(HEX)", (uint)tw_status);
-
-            return errmsg;
+            return String.Format("エラーが発生しました。TWB.STATUS = {0:X8}(HEX)", (uint)tw_status);
         }
 
         // フォームを閉じる前に呼ばれるメソッド
@@ -2071,7 +2067,7 @@ namespace ClientModeSampleCS
             // ハンドル取得
             m_hDev = (IntPtr)Int64.Parse(ClientList.SelectedItems[0].SubItems[2].Text);
             // 選択中の装置の装置番号を表示
-            DeviceNumberText.Text = ClientList.SelectedItems[0].SubItems[0].Text.ToString();
+            DeviceNumberText.Text = ClientList.SelectedItems[0].SubItems[0].Text;
 
             // 同期(装置から読み込む)
             UpdateControls(false);
@@ -2335,7 +2331,7 @@ namespace ClientModeSampleCS
                 }
 
                 // ボルト表示
-                textAD0.Text = (TWB.An16ToVolt(ad_buf)).ToString("0.00");
+                textAD0.Text = TWB.An16ToVolt(ad_buf).ToString("0.00");
 
                 // 下位6ビットを捨ててプログレスバーに合わせる
                 ad_buf >>= 6;
@@ -2355,7 +2351,7 @@ namespace ClientModeSampleCS
                 }
 
                 // ボルト表示
-                textAD1.Text = (TWB.An16ToVolt(ad_buf)).ToString("0.00");
+                textAD1.Text = TWB.An16ToVolt(ad_buf).ToString("0.00");
 
                 // 下位6ビットを捨ててプログレスバーに合わせる
                 ad_buf >>= 6;
@@ -2371,7 +2367,7 @@ namespace ClientModeSampleCS
                 }
 
                 // ボルト表示
-                textAD2.Text = (TWB.An16ToVolt(ad_buf)).ToString("0.00");
+                textAD2.Text = TWB.An16ToVolt(ad_buf).ToString("0.00");
 
                 // 下位6ビットを捨ててプログレスバーに合わせる
                 ad_buf >>= 6;
@@ -2387,7 +2383,7 @@ namespace ClientModeSampleCS
                 }
 
                 // ボルト表示
-                textAD3.Text = (TWB.An16ToVolt(ad_buf)).ToString("0.00");
+                textAD3.Text = TWB.An16ToVolt(ad_buf).ToString("0.00");
 
                 // 下位6ビットを捨ててプログレスバーに合わせる
                 ad_buf >>= 6;
@@ -3007,7 +3003,7 @@ namespace ClientModeSampleCS
                 {
                     // The message uses the device-number text shown in the first column, which may
                     // be "undefined".
-                    MessageText.AppendText("装置番号" + item.Text.ToString() + "との接続が切れました。\r\n");
+                    MessageText.AppendText("装置番号" + item.Text + "との接続が切れました。\r\n");
                     item.Remove();
                 }
             }
@@ -3031,7 +3027,7 @@ namespace ClientModeSampleCS
         /// first takes any pending connections, then pushes the screen state to the selected
         /// device.
         /// </summary>
-        private void timer1_Tick_1(object sender, EventArgs e)
+        private void timer1_Tick(object sender, EventArgs e)
         {
             // クライアント接続
             AcceptClient();
