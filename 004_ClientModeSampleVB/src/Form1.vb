@@ -202,7 +202,6 @@ Public Class Form1
         Dim status As Int32
         Dim tempbyte As Byte
         Dim tempint As Int32
-        Dim errobj As ApplicationException
 
         If flgWrite Then
             ' DA sliders run 0 to 255 and are shown as volts by value * 5 / 256, so 128 shows 2.50
@@ -760,23 +759,22 @@ Public Class Form1
                     Throw New ApplicationException(GetErrMsg(status))
                 End If
                 ' The byte read back is 0 to 255, which fits the slider Maximum of 255.
-                trackDA0.Value = CInt(tempbyte)
+                trackDA0.Value = tempbyte
 
                 'DA1 read
                 status = TWB_PortRead(m_hDev, TWB_RPORT.DA1, tempbyte)
                 If status <> TW_CMMD.TW_CMMD_NORMAL Then
                     Throw New ApplicationException(GetErrMsg(status))
                 End If
-                trackDA1.Value = CInt(tempbyte)
+                trackDA1.Value = tempbyte
             End If
 
         Catch ex As ApplicationException
-            errobj = ex
             ' Any failed call drops the current board. It is closed before the message box is
             ' shown, so m_hDev is already zero and timer ticks during the modal box do not retry
             ' the failed handle.
             CloseDevice(m_hDev)
-            MsgBox(errobj.Message, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
