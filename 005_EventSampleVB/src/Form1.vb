@@ -79,9 +79,7 @@ Public Class Form1
     End Sub
 
     Private Function GetErrMsg(ByVal err As Integer) As String
-        Dim errMsg As String
-        errMsg = String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
-        Return errMsg
+        Return String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
     End Function
 
     Private Function Initialize() As Integer
@@ -166,7 +164,7 @@ Public Class Form1
             'MESSAGE：送信するメッセージ。
             HwEvent.hRecvWindow = Me.Handle
             ' This must match the message number WndProc checks.
-            HwEvent.Message = WM_APP + 1 'WM_APP + 1
+            HwEvent.Message = WM_APP + 1
 
             UpdateHwEventParam = TWB.TWB_SetHwEvent(m_hDev, HwEvent)
 
@@ -218,26 +216,26 @@ Public Class Form1
             Select Case m.WParam
                 ' WParam carries one event bit, matching the EventBits values. LParam carries the
                 ' count. Str puts a leading space before non-negative numbers.
-                Case 1 'PC0
+                Case TWB.TWB_HW_EVENT_BITS.PCCmp0
                     PC_Cnt0.Text = Str(m.LParam.ToInt32)
-                Case 2 'PC1
+                Case TWB.TWB_HW_EVENT_BITS.PCCmp1
                     PC_Cnt1.Text = Str(m.LParam.ToInt32)
-                Case 4 'PC2
+                Case TWB.TWB_HW_EVENT_BITS.PCCmp2
                     PC_Cnt2.Text = Str(m.LParam.ToInt32)
-                Case 8 'PC3
+                Case TWB.TWB_HW_EVENT_BITS.PCCmp3
                     PC_Cnt3.Text = Str(m.LParam.ToInt32)
-                Case 16 'AD0
+                Case TWB.TWB_HW_EVENT_BITS.ADCmp0
                     ' The running count lets repeated events on the same channel be told apart. It
                     ' is reset each time the event setting is sent.
                     m_AdMsgCnt = m_AdMsgCnt + 1
                     ADMessageText.Text = Str(m_AdMsgCnt) + ": AD0が指定の値になりました。"
-                Case 32 'AD1
+                Case TWB.TWB_HW_EVENT_BITS.ADCmp1
                     m_AdMsgCnt = m_AdMsgCnt + 1
                     ADMessageText.Text = Str(m_AdMsgCnt) + ": AD1が指定の値になりました。"
-                Case 64 'AD2
+                Case TWB.TWB_HW_EVENT_BITS.ADCmp2
                     m_AdMsgCnt = m_AdMsgCnt + 1
                     ADMessageText.Text = Str(m_AdMsgCnt) + ": AD2が指定の値になりました。"
-                Case 128 'AD3
+                Case TWB.TWB_HW_EVENT_BITS.ADCmp3
                     m_AdMsgCnt = m_AdMsgCnt + 1
                     ADMessageText.Text = Str(m_AdMsgCnt) + ": AD3が指定の値になりました。"
             End Select
