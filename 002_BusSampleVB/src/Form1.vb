@@ -168,14 +168,9 @@ Public Class Form1
     ''' <returns>作成したエラーメッセージ</returns>
     ''' <remarks></remarks>
     Private Function GetErrMsg(ByVal err As Integer) As String
-
-        Dim Message As String
-
         ' The code is shown as eight hex digits. For example, 1 shows as 00000001 and -1 shows as
         ' FFFFFFFF.
-        Message = String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
-
-        Return (Message)
+        Return String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
     End Function
 
 

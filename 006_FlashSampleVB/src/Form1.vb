@@ -42,10 +42,7 @@ Public Class Form1
     Private Sub AddressConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddressConnect.Click
         If m_hDev <> Nothing Then Exit Sub
 
-        Dim addr As String
-        addr = textAddress.Text
-        TWB.TWB_OpenByAddress(m_hDev, addr, TWB.TWB_OPEN_OPT.TWB_OPEN_BY_ADDRESS Or TWB.TWB_OPEN_OPT.TWB_OPEN_OPT_LOCK)
-        textAddress.Text = addr
+        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, TWB.TWB_OPEN_OPT.TWB_OPEN_BY_ADDRESS Or TWB.TWB_OPEN_OPT.TWB_OPEN_OPT_LOCK)
         If m_hDev <> Nothing Then
             Connect.Enabled = False
             AddressConnect.Enabled = False
@@ -83,9 +80,7 @@ Public Class Form1
     ''' エラーコードに対応するエラーメッセージを返します
     ''' </summary>
     Private Function GetErrMsg(ByVal err As Integer) As String
-        Dim ret As String
-        ret = String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
-        Return ret
+        Return String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
     End Function
 
     ''' <summary>
@@ -122,7 +117,7 @@ Public Class Form1
         Dim ret As Integer
         ' The block address is (m_EB + 1) * 4096, so EB1 reads from &H1000, EB2 from &H2000 and
         ' EB3 from &H3000. A nonzero return is an error code.
-        ret = TWB.TWB_FlashRead(m_hDev, ((m_EB + 1) * 4096), buf, 4096)
+        ret = TWB.TWB_FlashRead(m_hDev, (m_EB + 1) * 4096, buf, 4096)
         If ret Then
             ' The connection is closed before the message is shown, so the buttons are already
             ' disabled. Nothing is drawn from a failed read.

@@ -91,7 +91,7 @@ Public Class WriteForm
             '  ASCII表示
             line &= " : "
             For t = 0 To 15
-                If m_WriteData(ofs + t) >= CByte(&H20) And m_WriteData(ofs + t) <= CByte(&H7F) Then
+                If m_WriteData(ofs + t) >= &H20 And m_WriteData(ofs + t) <= &H7F Then
                     line &= Chr(m_WriteData(ofs + t))
                 Else
                     line &= "."
